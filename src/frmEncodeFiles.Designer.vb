@@ -65,7 +65,7 @@ Partial Class frmEncodeFiles
         'Button1
         '
         Me.Button1.Enabled = False
-        Me.Button1.Location = New System.Drawing.Point(8, 64)
+        Me.Button1.Location = New System.Drawing.Point(8, 74)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(56, 24)
         Me.Button1.TabIndex = 10
@@ -89,7 +89,7 @@ Partial Class frmEncodeFiles
         'ListView1
         '
         Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
-        Me.ListView1.Location = New System.Drawing.Point(8, 96)
+        Me.ListView1.Location = New System.Drawing.Point(8, 104)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(160, 17)
         Me.ListView1.TabIndex = 20
@@ -135,7 +135,7 @@ Partial Class frmEncodeFiles
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(8, 82)
+        Me.CheckBox1.Location = New System.Drawing.Point(72, 78)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(114, 17)
         Me.CheckBox1.TabIndex = 28
@@ -145,7 +145,7 @@ Partial Class frmEncodeFiles
         'frmEncodeFiles
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(304, 118)
+        Me.ClientSize = New System.Drawing.Size(304, 260)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.StatusBar1)

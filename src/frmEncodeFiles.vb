@@ -228,8 +228,8 @@ errHandler:
             lstrEmailAddress = Mid(HideEmailAddress, llngO1, llngO2 - llngO1)  'Get email address
             lstrNewDataline = ""
             For x = 1 To Len(lstrEmailAddress)
-                ' Each character becomes "%" plus the hex of its code, e.g. "@" gives "%40".
-                lstrNewDataline = lstrNewDataline & "%" & Hex(Asc(Mid(lstrEmailAddress, x, 1)))
+                ' Each character becomes "%" plus two hex digits of its code, e.g. "@" gives "%40".
+                lstrNewDataline = lstrNewDataline & "%" & Hex(Asc(Mid(lstrEmailAddress, x, 1))).PadLeft(2, "0"c)
             Next x
             lstrNewDataline = "<SCRIPT>document.write(unescape('" & lstrNewDataline & "'));</SCRIPT>"
             HideEmailAddress = Replace(HideEmailAddress, lstrEmailAddress, lstrNewDataline)
@@ -266,7 +266,7 @@ errHandler:
             'print more than one on the same line
             lstrNewDataline = ""
             For x = 1 To Len(lstrEmailAddress)
-                lstrNewDataline = lstrNewDataline & "%" & Hex(Asc(Mid(lstrEmailAddress, x, 1)))
+                lstrNewDataline = lstrNewDataline & "%" & Hex(Asc(Mid(lstrEmailAddress, x, 1))).PadLeft(2, "0"c)
             Next x
             lstrNewDataline = "<SCRIPT>document.write(unescape('" & lstrNewDataline & "'));</SCRIPT>"
             HideEmailAddress = Replace(HideEmailAddress, lstrEmailAddress, lstrNewDataline)
@@ -290,8 +290,8 @@ errHandler:
         FileOpen(lintFreeFile, lstrSourceFile, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
 
         Do Until EOF(lintFreeFile)
-            ' LineInput drops the line ends, so the file is searched and written as a single line.
-            lstrData = lstrData & LineInput(lintFreeFile)
+            ' LineInput drops the line ends, so each line gets its line end back.
+            lstrData = lstrData & LineInput(lintFreeFile) & vbCrLf
         Loop 'End EOF()
 
         FileClose(lintFreeFile)
