@@ -8,16 +8,16 @@ Imports Microsoft.Win32
 Public Class FormTests
     Implements IDisposable
 
-    ' The program's key, under its product name; a code stored there before the tests is put back.
-    Private mstrKey As String = "Software\DaldaTia\InvisibleEmail"
-    Private mobjStoredReg As Object = Registry.LocalMachine.CreateSubKey(mstrKey).GetValue("Reg")
+    ' The program's key, under its product name; what it held before each test is put back after it.
+    Private mobjKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DaldaTia\InvisibleEmail")
+    Private mdicStored As Dictionary(Of String, Object) = mobjKey.GetValueNames().ToDictionary(Function(n) n, Function(n) mobjKey.GetValue(n))
     Private mstrDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
     Private mlstMessages As New List(Of String)
     Private WithEvents mobjCloser As New Timer With {.Interval = 50, .Enabled = True}
 
     Public Sub New()
         Directory.CreateDirectory(mstrDir)
-        Registry.LocalMachine.CreateSubKey(mstrKey).DeleteValue("Reg", False)
+        mobjKey.DeleteValue("Reg", False)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -25,8 +25,12 @@ Public Class FormTests
             lobjForm.Dispose()
         Next
         mobjCloser.Dispose()
-        Registry.LocalMachine.CreateSubKey(mstrKey).DeleteValue("Reg", False)
-        If mobjStoredReg IsNot Nothing Then Registry.LocalMachine.CreateSubKey(mstrKey).SetValue("Reg", mobjStoredReg)
+        For Each lstrName As String In mobjKey.GetValueNames()
+            mobjKey.DeleteValue(lstrName)
+        Next
+        For Each lobjValue In mdicStored
+            mobjKey.SetValue(lobjValue.Key, lobjValue.Value)
+        Next
         Directory.Delete(mstrDir, True)
     End Sub
 
@@ -65,6 +69,11 @@ Public Class FormTests
         Assert.False(lobjMain.IsRegistered)
         Assert.EndsWith(" - Demo Mode", lobjMain.Text)
         Assert.Contains("This program will work in demo mode.  Some functions will not work until this software is purchased.", mlstMessages)
+        Dim ldatEnd As Date = Now.AddSeconds(10)
+        Do While lobjMain.Opacity < 1 And Now < ldatEnd
+            Application.DoEvents()
+        Loop
+        Assert.Equal(1.0, lobjMain.Opacity)
 
         Click(lobjMain.linkCutAndPaste)
         Assert.False(Opened(Of frmCutAndPaste)().tbxEncodeTo.Enabled)
@@ -200,7 +209,7 @@ Public Class FormTests
 
     <Fact>
     Public Sub RegisterShowsTheStoredCodeAndRefusesEachNewOne()
-        Registry.LocalMachine.CreateSubKey(mstrKey).SetValue("Reg", "ABC-123")
+        mobjKey.SetValue("Reg", "ABC-123")
         Dim lobjForm As New frmRegister
         lobjForm.Show()
         Assert.Equal("ABC-123", lobjForm.tbxRegKey.Text)
@@ -212,7 +221,7 @@ Public Class FormTests
         lobjForm.Button1.PerformClick()
 
         Assert.Equal({"The number you provided was incorrect.  Please try again.", "The number you provided was incorrect.  Please try again."}, mlstMessages)
-        Assert.Equal("ABC-123", Registry.LocalMachine.OpenSubKey(mstrKey).GetValue("Reg"))
+        Assert.Equal("ABC-123", mobjKey.GetValue("Reg"))
         Assert.True(lobjForm.tbxRegKey.Enabled And lobjForm.Button1.Enabled And lobjForm.Button2.Enabled)
         lobjForm.Button2.PerformClick()
         Assert.True(lobjForm.IsDisposed)
