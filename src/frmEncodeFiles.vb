@@ -67,6 +67,7 @@ errHandler:
 
         TextBox1.Text = objHKLM_Key.GetValue("Source")
         TextBox2.Text = objHKLM_Key.GetValue("Destination")
+        objHKLM_Key.Close()
 
         Exit Sub
 errHandler:
@@ -81,6 +82,7 @@ errHandler:
 
         objHKLM_Key.SetValue("Source", TextBox1.Text)
         objHKLM_Key.SetValue("Destination", TextBox2.Text)
+        objHKLM_Key.Close()
 
         Exit Sub
 errHandler:
@@ -109,6 +111,7 @@ errHandler:
         Dim lintFreeFile As Integer
         Dim lstrSourceFile As String
         Dim lstrFile As String
+        Dim lstrDestinationFile As String
         Dim mp As New TextParser
 
         'Error checking
@@ -165,11 +168,11 @@ errHandler:
                     'These cause problems might as well not convert them anyway
                     ListView1.Items.Add("* Skipped '" & mp.GetFileName(lstrFile) & "'")
                 Else
-                    ' In folder mode the untouched original is copied to the destination folder
-                    ' and then the source file is rewritten in place, which is why the folders
-                    ' must differ.
-                    FileCopy(lstrFile, mp.GetFilePath(TextBox2.Text) & mp.GetFileName(lstrFile))
-                    ConvertFile(lstrFile, lstrFile)
+                    ' In folder mode each file is copied to the destination folder, and the types of
+                    ' the filter's first entry are converted there; the source folder is left as it is.
+                    lstrDestinationFile = mp.GetFilePath(TextBox2.Text) & mp.GetFileName(lstrFile)
+                    FileCopy(lstrFile, lstrDestinationFile)
+                    If InStr(Split(gstrFileFilter, "|")(1) & ";", "*" & LCase(System.IO.Path.GetExtension(lstrFile)) & ";") > 0 Then ConvertFile(lstrFile, lstrDestinationFile)
                 End If
 
                 ' Dir() with no argument continues the listing started above, so no other Dir call
@@ -186,6 +189,7 @@ errHandler:
 
         Exit Sub
 errHandler:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, Application.ProductName)
         Err.Clear()
     End Sub
 
@@ -222,8 +226,9 @@ errHandler:
         While llngO1 <> 0
             gintReplacements += 1
             ' Adding 4 moves the end past "</a>", so the whole anchor, closing tag included, is
-            ' encoded.
+            ' encoded. An anchor that is never closed runs to the end of the text.
             llngO2 = InStr(llngO1, LCase(HideEmailAddress), "</a>", CompareMethod.Text) + 4
+            If llngO2 = 4 Then llngO2 = Len(HideEmailAddress) + 1
 
             lstrEmailAddress = Mid(HideEmailAddress, llngO1, llngO2 - llngO1)  'Get email address
             lstrNewDataline = ""
@@ -319,7 +324,8 @@ errHandler:
         FileClose(lintFreeFile)
         Exit Sub
 errHandler:
-        Err.Clear()
+        ' The caller reports the error, so a failed file is not reported as protected.
+        Err.Raise(Err.Number, , Err.Description)
     End Sub
 
 End Class

@@ -26,7 +26,7 @@ Public Class frmMailto
             tbxEmail.Text = "demo@product.example"
         End If
 
-        lstrTemp = "<a href=" & Chr(34) & "mailto:" & tbxEmail.Text & "?subject=" & tbxSubject.Text & Chr(34) & ">" & tbxTitle.Text & "</a>"
+        lstrTemp = "<a href=" & Chr(34) & "mailto:" & tbxEmail.Text & "?subject=" & Uri.EscapeDataString(tbxSubject.Text) & Chr(34) & ">" & tbxTitle.Text & "</a>"
 
         tbxEncoded.Text = "<SCRIPT>document.write(unescape('" & lobjEncdr.EncodeText(lstrTemp) & "'));</SCRIPT>"
 

@@ -9,7 +9,8 @@ Public Class FormTests
     Implements IDisposable
 
     ' The program's key, under its product name; what it held before each test is put back after it.
-    Private mobjKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DaldaTia\InvisibleEmail")
+    Private Const mstrKeyName As String = "Software\DaldaTia\InvisibleEmail"
+    Private mobjKey As RegistryKey = Registry.LocalMachine.CreateSubKey(mstrKeyName)
     Private mdicStored As Dictionary(Of String, Object) = mobjKey.GetValueNames().ToDictionary(Function(n) n, Function(n) mobjKey.GetValue(n))
     Private mstrDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
     Private mlstMessages As New List(Of String)
@@ -25,6 +26,8 @@ Public Class FormTests
             lobjForm.Dispose()
         Next
         mobjCloser.Dispose()
+        ' Under Mono, the program closing its handle on the key closes this one too.
+        mobjKey = Registry.LocalMachine.CreateSubKey(mstrKeyName)
         For Each lstrName As String In mobjKey.GetValueNames()
             mobjKey.DeleteValue(lstrName)
         Next
@@ -110,11 +113,12 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub EncodeFilesProtectsAWholeFolderAndKeepsTheOriginals()
+    Public Sub EncodeFilesProtectsAWholeFolderIntoTheDestinationAndLeavesOtherFilesAsTheyAre()
         Directory.CreateDirectory(Path.Combine(mstrDir, "site"))
         Directory.CreateDirectory(Path.Combine(mstrDir, "copy"))
         File.WriteAllText(Path.Combine(mstrDir, "site/a.html"), "<p>ann@site.example</p>")
         File.WriteAllText(Path.Combine(mstrDir, "site/b.zip"), "zip")
+        File.WriteAllBytes(Path.Combine(mstrDir, "site/c.gif"), New Byte() {&H47, &H49, &H46, &HA, &HFF})
         Dim lobjForm As New frmEncodeFiles
         lobjForm.IsRegistered = True
         lobjForm.Show()
@@ -124,9 +128,10 @@ Public Class FormTests
 
         lobjForm.Button1.PerformClick()
 
-        Assert.Equal("<p>ann@site.example</p>", File.ReadAllText(Path.Combine(mstrDir, "copy/a.html")))
-        Assert.Equal("<p>ann@site.example</p>" & vbCrLf, Unescaped(File.ReadAllText(Path.Combine(mstrDir, "site/a.html"))))
-        Assert.DoesNotContain("@", File.ReadAllText(Path.Combine(mstrDir, "site/a.html")))
+        Assert.Equal("<p>ann@site.example</p>", File.ReadAllText(Path.Combine(mstrDir, "site/a.html")))
+        Assert.Equal("<p>ann@site.example</p>" & vbCrLf, Unescaped(File.ReadAllText(Path.Combine(mstrDir, "copy/a.html"))))
+        Assert.DoesNotContain("@", File.ReadAllText(Path.Combine(mstrDir, "copy/a.html")))
+        Assert.Equal(New Byte() {&H47, &H49, &H46, &HA, &HFF}, File.ReadAllBytes(Path.Combine(mstrDir, "copy/c.gif")))
         Assert.False(File.Exists(Path.Combine(mstrDir, "copy/b.zip")))
         Assert.Contains("* Skipped 'b.zip'", lobjForm.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
     End Sub
@@ -150,6 +155,9 @@ Public Class FormTests
         lobjForm.CheckBox1.Checked = True
         lobjForm.Button1.PerformClick()
         lobjForm.CheckBox1.Checked = False
+        lobjForm.TextBox2.Text = WinPath("none/safe.html")
+        lobjForm.Button1.PerformClick()
+        lobjForm.TextBox2.Text = WinPath("safe.html")
         lobjForm.IsRegistered = False
         lobjForm.Button1.PerformClick()
 
@@ -157,6 +165,7 @@ Public Class FormTests
                       "The source and destination files cannot be the same.  Pleaes change these and try again.",
                       "The file '" & WinPath("none.html") & "' does not exist.",
                       "The source and destination folder must be different to protect all the files in the source folder.",
+                      "Could not find a part of the path """ & Path.Combine(mstrDir, "none/safe.html") & """.",
                       "This Function does not work in demo mode."}, mlstMessages)
         Assert.Equal({Path.Combine(mstrDir, "page.html")}, Directory.GetFiles(mstrDir))
         Assert.Equal("ann@site.example", File.ReadAllText(Path.Combine(mstrDir, "page.html")))
