@@ -213,8 +213,8 @@ errHandler:
     Private Function HideEmailAddress(ByVal lstrDataline As String) As String
         On Error GoTo errHandler
 
-        Dim llngO2 As Long
-        Dim llngO1 As Long
+        Dim llngEndPosition As Long
+        Dim llngStartPosition As Long
         Dim lstrEmailAddress As String
         Dim lstrNewDataline As String
         Dim x As Long
@@ -222,15 +222,15 @@ errHandler:
         HideEmailAddress = lstrDataline 'So error will not occur when editing dataline
 
         'Encode href="mailto:"
-        llngO1 = InStr(LCase(HideEmailAddress), "<a href=""mailto:")
-        While llngO1 <> 0
+        llngStartPosition = InStr(LCase(HideEmailAddress), "<a href=""mailto:")
+        While llngStartPosition <> 0
             gintReplacements += 1
             ' Adding 4 moves the end past "</a>", so the whole anchor, closing tag included, is
             ' encoded. An anchor that is never closed runs to the end of the text.
-            llngO2 = InStr(llngO1, LCase(HideEmailAddress), "</a>", CompareMethod.Text) + 4
-            If llngO2 = 4 Then llngO2 = Len(HideEmailAddress) + 1
+            llngEndPosition = InStr(llngStartPosition, LCase(HideEmailAddress), "</a>", CompareMethod.Text) + 4
+            If llngEndPosition = 4 Then llngEndPosition = Len(HideEmailAddress) + 1
 
-            lstrEmailAddress = Mid(HideEmailAddress, llngO1, llngO2 - llngO1)  'Get email address
+            lstrEmailAddress = Mid(HideEmailAddress, llngStartPosition, llngEndPosition - llngStartPosition)  'Get email address
             lstrNewDataline = ""
             For x = 1 To Len(lstrEmailAddress)
                 ' Each character becomes "%" plus two hex digits of its code, e.g. "@" gives "%40".
@@ -240,32 +240,32 @@ errHandler:
             HideEmailAddress = Replace(HideEmailAddress, lstrEmailAddress, lstrNewDataline)
             ' The encoded anchor no longer contains the search text, so the next search finds the
             ' following anchor.
-            llngO1 = InStr(LCase(HideEmailAddress), "<a href=""mailto:")
+            llngStartPosition = InStr(LCase(HideEmailAddress), "<a href=""mailto:")
         End While
 
         '---Encode plain email addresses ---
 
-        llngO1 = InStr(LCase(HideEmailAddress), "@")
+        llngStartPosition = InStr(LCase(HideEmailAddress), "@")
 
-        While llngO1 <> 0
+        While llngStartPosition <> 0
             gintReplacements += 1
 
             ' The forward scan stops at the first space after the "@", or runs to one past the end
             ' of the line when there is none.
-            For llngO2 = llngO1 To Len(HideEmailAddress)
-                If Mid(HideEmailAddress, llngO2, 1) = " " Then Exit For
-            Next llngO2
+            For llngEndPosition = llngStartPosition To Len(HideEmailAddress)
+                If Mid(HideEmailAddress, llngEndPosition, 1) = " " Then Exit For
+            Next llngEndPosition
 
-            For llngO1 = llngO1 To 1 Step -1
-                If Mid(HideEmailAddress, llngO1, 1) = " " Then Exit For
-            Next llngO1
+            For llngStartPosition = llngStartPosition To 1 Step -1
+                If Mid(HideEmailAddress, llngStartPosition, 1) = " " Then Exit For
+            Next llngStartPosition
 
             ' With no space before the "@" the backward loop ends at 0, so the address starts at
             ' the first character. Otherwise it starts on the space itself, e.g. in "a b@c d" the
             ' "@" is at 4, the scans stop at 2 and 6, and " b@c" is taken.
-            If llngO1 = 0 Then llngO1 = 1
+            If llngStartPosition = 0 Then llngStartPosition = 1
 
-            lstrEmailAddress = Mid(HideEmailAddress, llngO1, llngO2 - llngO1)
+            lstrEmailAddress = Mid(HideEmailAddress, llngStartPosition, llngEndPosition - llngStartPosition)
 
             'There is a space in the beginning of this encoded address so that they can
             'print more than one on the same line
@@ -276,7 +276,7 @@ errHandler:
             lstrNewDataline = "<SCRIPT>document.write(unescape('" & lstrNewDataline & "'));</SCRIPT>"
             HideEmailAddress = Replace(HideEmailAddress, lstrEmailAddress, lstrNewDataline)
 
-            llngO1 = InStr(LCase(HideEmailAddress), "@")
+            llngStartPosition = InStr(LCase(HideEmailAddress), "@")
         End While
 
 
