@@ -31,7 +31,7 @@ errHandler:
         Err.Clear()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEncodeFiles_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo errHandler
 
         ' The first entry groups every supported type, and both dialogs share this filter.
@@ -46,7 +46,7 @@ errHandler:
         Err.Clear()
     End Sub
 
-    Private Sub form1_REsize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmEncodeFiles_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         On Error Resume Next
 
         TextBox1.Width = cmdBrowse.Left - 90
