@@ -112,7 +112,7 @@ errHandler:
         Dim lstrSourceFile As String
         Dim lstrFile As String
         Dim lstrDestinationFile As String
-        Dim mp As New TextParser
+        Dim lobjText As New TextParser
 
         'Error checking
         If TextBox2.Text = "" Then
@@ -141,8 +141,8 @@ errHandler:
         'See if doing all the files in the folder
         If CheckBox1.Checked = True Then
 
-            If mp.GetFilePath(TextBox1.Text) <> mp.GetFilePath(TextBox2.Text) And mp.GetFilePath(TextBox1.Text) <> "" And mp.GetFilePath(TextBox2.Text) <> "" Then
-                lstrSourceFile = mp.GetFilePath(TextBox1.Text) & "*.*"
+            If lobjText.GetFilePath(TextBox1.Text) <> lobjText.GetFilePath(TextBox2.Text) And lobjText.GetFilePath(TextBox1.Text) <> "" And lobjText.GetFilePath(TextBox2.Text) <> "" Then
+                lstrSourceFile = lobjText.GetFilePath(TextBox1.Text) & "*.*"
                 lblnAllFiles = True
             Else
                 MsgBox("The source and destination folder must be different to protect all the files in the source folder.", MsgBoxStyle.Information, Application.ProductName)
@@ -163,14 +163,14 @@ errHandler:
         Else  'Do all the files in the folder
             lstrFile = Dir(lstrSourceFile)
             Do While lstrFile <> ""
-                lstrFile = mp.GetFilePath(TextBox1.Text) & lstrFile
-                If InStr(1, LCase(mp.GetFileName(lstrFile)), ".exe") > 0 Or InStr(1, LCase(mp.GetFileName(lstrFile)), ".zip") > 0 Then
+                lstrFile = lobjText.GetFilePath(TextBox1.Text) & lstrFile
+                If InStr(1, LCase(lobjText.GetFileName(lstrFile)), ".exe") > 0 Or InStr(1, LCase(lobjText.GetFileName(lstrFile)), ".zip") > 0 Then
                     'These cause problems might as well not convert them anyway
-                    ListView1.Items.Add("* Skipped '" & mp.GetFileName(lstrFile) & "'")
+                    ListView1.Items.Add("* Skipped '" & lobjText.GetFileName(lstrFile) & "'")
                 Else
                     ' In folder mode each file is copied to the destination folder, and the types of
                     ' the filter's first entry are converted there; the source folder is left as it is.
-                    lstrDestinationFile = mp.GetFilePath(TextBox2.Text) & mp.GetFileName(lstrFile)
+                    lstrDestinationFile = lobjText.GetFilePath(TextBox2.Text) & lobjText.GetFileName(lstrFile)
                     FileCopy(lstrFile, lstrDestinationFile)
                     If InStr(Split(gstrFileFilter, "|")(1) & ";", "*" & LCase(System.IO.Path.GetExtension(lstrFile)) & ";") > 0 Then ConvertFile(lstrFile, lstrDestinationFile)
                 End If
