@@ -11,7 +11,7 @@ Public Class Encoder
         Dim lstrRet As String
 
         For lintCharLoop = 1 To Len(lstrText)
-            lstrRet = lstrRet & "%" & Hex(Asc(Mid(lstrText, CInt(lintCharLoop), 1))).PadLeft(2, "0"c)
+            lstrRet = lstrRet & "%" & Hex(Asc(Mid(lstrText, lintCharLoop, 1))).PadLeft(2, "0"c)
         Next
 
         Return lstrRet

@@ -32,14 +32,12 @@ Failed:
 
         On Error GoTo Failed
 
-        Dim lstrTempText As String
-        lstrTempText = ""
         Dim lnumStartPosition As Long
         Dim lnumEndPosition As Long
 
         If InStr(1, lstrBodyText, lstrStartText) = 0 Then
 
-            Return lstrTempText
+            Return ""
         End If
 
         If lstrStartText <> "" Then

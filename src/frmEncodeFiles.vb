@@ -108,7 +108,6 @@ errHandler:
         On Error GoTo errHandler
 
         Dim lblnAllFiles As Boolean
-        Dim lintFreeFile As Integer
         Dim lstrSourceFile As String
         Dim lstrFile As String
         Dim lstrDestinationFile As String
@@ -130,7 +129,6 @@ errHandler:
         StatusBar1.Text = "0"
 
         'Do the encoding
-        lintFreeFile = FreeFile()
         lstrSourceFile = TextBox1.Text
 
         If IsRegistered = False Then
